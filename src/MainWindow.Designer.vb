@@ -147,6 +147,7 @@ Partial Class MainWindow
         '
         Me.PlayOption.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PlayOption.BackColor = System.Drawing.Color.Lime
+        Me.PlayOption.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.PlayOption.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.PlayOption.ForeColor = System.Drawing.Color.Black
         Me.PlayOption.Items.Add("REPEAT 1")

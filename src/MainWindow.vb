@@ -56,6 +56,10 @@ Public Class MainWindow
     End Sub
 
     Private Sub MainWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Under Mono the zero-width OverTracker breaks the stacking of the controls' windows, which
+        ' leaves PictureBox1 over the list button. Moving FloatCombo away and back restacks them.
+        FloatCombo.SendToBack()
+        FloatCombo.BringToFront()
         PlayOption.SelectedIndex = 0
         ' Loop and shuffle in the player stay off because this form does repeat and shuffle
         ' itself.
@@ -103,7 +107,7 @@ Public Class MainWindow
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The folder comes from the picked file's path, and every .mp3 in it is listed. Like
             ' is case-insensitive here, so .MP3 also matches.
-            Dim MyArr() As String = System.IO.Directory.GetFiles(OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\")))
+            Dim MyArr() As String = System.IO.Directory.GetFiles(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
             System.Array.Sort(MyArr)
             PlayList.Clear()
             Dim i As Integer
@@ -117,8 +121,8 @@ Public Class MainWindow
                     ICD(PlayList)
                 End If
             End If
+            NowFolder = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
             PlayListSelect(0)
-            NowFolder = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\"))
             If ListWindow.Shown Then ListWindow.ListShow()
             ' Playlist indices changed, so a shuffle bag built from the old list is rebuilt.
             If PlayOption.SelectedIndex = 2 Then UnderPLCreate()
@@ -406,8 +410,9 @@ Public Class MainWindow
             End If
         End If
         FileOpened = False
-        ' Empties the progress bar for the new or restarted track.
+        ' Empties the progress bar, and restarts the lyric scan, for the new or restarted track.
         OverTracker.Width = 0
+        LastSelectLyricIndex = -1
         FileOpened = True
     End Sub
 
