@@ -12,17 +12,12 @@ End Enum
 Public Class WindowsMediaPlayer
     Public ReadOnly settings As New Settings
     Public ReadOnly controls As New Controls
-    Private MediaURL As String = ""
 
     ' Opening a file stops what was playing and reads the new file's length.
-    Public Property URL() As String
-        Get
-            Return MediaURL
-        End Get
+    Public WriteOnly Property URL() As String
         Set(ByVal value As String)
             Dim Media As New Media(value)
             controls.stop()
-            MediaURL = value
             controls.Media = Media
         End Set
     End Property
@@ -42,7 +37,6 @@ Public Class WindowsMediaPlayer
     Public Sub close()
         controls.stop()
         controls.Media = Nothing
-        MediaURL = ""
     End Sub
 End Class
 
