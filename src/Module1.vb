@@ -44,9 +44,8 @@ Module Module1
             NowPlayingFN = FN
             FileOpened = True
             LyricArrayList.Clear()
-            If System.IO.File.Exists(System.IO.Path.ChangeExtension(FN, ".txt")) Then
-                LoadtoArray(System.IO.Path.ChangeExtension(FN, ".txt"), LyricArrayList)
-            End If
+            Dim LyricFN As String = System.IO.Path.ChangeExtension(FN, ".txt")
+            If System.IO.File.Exists(LyricFN) Then LoadtoArray(LyricFN, LyricArrayList)
             LastSelectLyricIndex = -1
             MainWindow.FloatCombo.Text = System.IO.Path.GetFileName(FN)
             MainWindow.Info.Text = System.IO.Path.GetFileName(FN)
