@@ -124,8 +124,8 @@ Public Class MainWindow
             NowFolder = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
             PlayListSelect(0)
             If ListWindow.Shown Then ListWindow.ListShow()
-            ' Playlist indices changed, so a shuffle bag built from the old list is rebuilt.
-            If PlayOption.SelectedIndex = 2 Then UnderPLCreate()
+            ' Playlist indices changed, so a shuffle bag, filtered or not, is rebuilt for the new list.
+            If PlayOption.SelectedIndex >= 2 Then UnderPLCreate()
         End If
     End Sub
 
@@ -135,9 +135,9 @@ Public Class MainWindow
             maxtime = Int(MP3PlayUnit.currentMedia.duration)
         Catch err As Exception
         End Try
-        ' Timer1 ticks once a second, and the track counts as finished when the whole-second
-        ' position equals the whole-second duration.
-        If Int(MP3PlayUnit.controls.currentPosition) = maxtime Then
+        ' Timer1 ticks once a second, and the track counts as finished once the whole-second
+        ' position reaches the whole-second duration.
+        If Int(MP3PlayUnit.controls.currentPosition) >= maxtime Then
             NEXTBtn_Click(Me, EventArgs.Empty)
         Else
             ' The bar grows in proportion to position. 60 s into 240 s on a 234 px track gives
@@ -269,7 +269,7 @@ Public Class MainWindow
             PlayListSelect(0)
             If ListWindow.Shown Then ListWindow.ListShow()
         End If
-        If PlayOption.SelectedIndex = 2 Then UnderPLCreate()
+        If PlayOption.SelectedIndex >= 2 Then UnderPLCreate()
     End Sub
     Private Sub LyricSelect(ByVal Index As Integer)
         Try
@@ -445,8 +445,8 @@ Public Class MainWindow
         ' 177 px wide, starting 6 px in.
         ListWindow.Width = PictureBox1.Width * 0.94
         ListWindow.Height = Me.Height * 0.6
-        ListWindow.Left = PictureBox1.Left + CInt(PictureBox1.Width * 0.03)
-        ' Adding Me.Top turns the button's client position into a screen position.
+        ListWindow.Left = PictureBox1.Left + CInt(PictureBox1.Width * 0.03) + Me.Left
+        ' Adding Me.Left and Me.Top turns the client position into a screen position.
         ListWindow.Top = FloatCombo.Top + Me.Top
         ListWindow.Show()
     End Sub
@@ -455,7 +455,7 @@ Public Class MainWindow
         If ListWindow.Shown Then
             ListWindow.Width = PictureBox1.Width * 0.94
             ListWindow.Height = Me.Height * 0.6
-            ListWindow.Left = PictureBox1.Left + CInt(PictureBox1.Width * 0.03)
+            ListWindow.Left = PictureBox1.Left + CInt(PictureBox1.Width * 0.03) + Me.Left
             ListWindow.Top = FloatCombo.Top + Me.Top
         End If
     End Sub

@@ -70,6 +70,15 @@ Public Class MainWindowTests
         window.PlayOption.SelectedIndex = 3
         ' Keywords of SHUFFLE 1 IN XX and weights match case-sensitively there.
         Assert.Equal("0 1", Bag())
+        ' A rescan that finds another track rebuilds the filtered bag with the new indices.
+        Dim added = System.IO.Path.Combine(Player.Folder, "0 live.mp3")
+        System.IO.File.Copy(System.IO.Path.Combine(Player.Folder, "b live.mp3"), added)
+        Try
+            window.MenuItem2.PerformClick()
+            Assert.Equal("1 0 2", Bag())
+        Finally
+            System.IO.File.Delete(added)
+        End Try
         INXString = "nothing"
         window.UnderPLCreate()
         Assert.Equal(0, window.PlayOption.SelectedIndex)
