@@ -440,7 +440,7 @@ Public Class MainWindow
         NEXTBtn_Click(Me, EventArgs.Empty)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FloatCombo.Click
+    Private Sub FloatCombo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FloatCombo.Click
         ' The list window covers 94% of PictureBox1's width with a 3% margin. A width of 188 gives
         ' 177 px wide, starting 6 px in.
         ListWindow.Width = PictureBox1.Width * 0.94
