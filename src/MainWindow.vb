@@ -10,8 +10,8 @@ Public Class MainWindow
         ' still closes.
         MP3PlayUnit.close()
         Try
-            If System.IO.Directory.Exists(CStr(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)) + "\DPNX設定") = False Then
-                System.IO.Directory.CreateDirectory(CStr(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)) + "\DPNX設定")
+            If System.IO.Directory.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定") = False Then
+                System.IO.Directory.CreateDirectory(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定")
             End If
             ' The line order here is the one MainWindow_Load reads back: track index, play option,
             ' folder, keyword string.
@@ -72,10 +72,10 @@ Public Class MainWindow
             ' Load order matters. The shuffle weights and the playlist must be in place before
             ' quatarel.ini selects a track and sets PlayOption, because a shuffle mode rebuilds
             ' the bag at once.
-            If System.IO.File.Exists(CStr(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)) + "\DPNX設定\random.up") Then
+            If System.IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定\random.up") Then
                 LoadtoArray(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定\random.up", RandomUpList)
             End If
-            If System.IO.File.Exists(CStr(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)) + "\DPNX設定\default.dsl") Then
+            If System.IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定\default.dsl") Then
                 LoadtoArray(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定\default.dsl", PlayList)
                 If PlayList.Count > 0 Then
                     If PlayList.Item(0).ToString Like "*\*" Then
@@ -83,7 +83,7 @@ Public Class MainWindow
                     End If
                 End If
             End If
-            If System.IO.File.Exists(CStr(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)) + "\DPNX設定\quatarel.ini") Then
+            If System.IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定\quatarel.ini") Then
                 LoadtoArray(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定\quatarel.ini", LoadList)
                 ' Three lines are a settings file without the keyword string, and four include it.
                 ' INXString is set before PlayOption so a filtered shuffle builds from the saved
