@@ -327,22 +327,16 @@ Public Class MainWindow
     ''' Requires a ";" in Str. Without one IndexOf gives -1 and Substring(0, -1) throws.
     ''' </summary>
     Private Function GetLeftSC(ByVal Str As String) As String
-        Dim tstr, returnstr As String
-        tstr = Str
-        Dim SCL As Integer = tstr.IndexOf(";")
-        returnstr = tstr.Substring(0, SCL)
-        GetLeftSC = returnstr
+        Dim SCL As Integer = Str.IndexOf(";")
+        GetLeftSC = Str.Substring(0, SCL)
     End Function
 
     ''' <summary>
     ''' Without a ";" this returns the whole string.
     ''' </summary>
     Private Function GetRightSC(ByVal Str As String) As String
-        Dim tstr, returnstr As String
-        tstr = Str
-        Dim SCL As Integer = tstr.IndexOf(";")
-        returnstr = tstr.Substring(SCL + 1)
-        GetRightSC = returnstr
+        Dim SCL As Integer = Str.IndexOf(";")
+        GetRightSC = Str.Substring(SCL + 1)
     End Function
 
     Private Sub OverTracker_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OverTracker.MouseDown
