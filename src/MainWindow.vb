@@ -164,14 +164,14 @@ Public Class MainWindow
                 If RandomUpList.Count > 0 Then
                     Dim uli As Integer
                     For uli = 0 To RandomUpList.Count - 1
-                        Dim priTstr As String = GetLeftSC(RandomUpList.Item(uli).ToString)
-                        Dim gureTstr As String = "*" + priTstr + "*"
-                        Dim nowTstr As String = GetRightSC(RandomUpList.Item(uli).ToString)
-                        If PlayList.Item(pli).ToString Like gureTstr Then
-                            Dim addNin As Integer
-                            For addNin = 2 To CInt(nowTstr)
+                        Dim keyword As String = GetLeftSC(RandomUpList.Item(uli).ToString)
+                        Dim pattern As String = "*" + keyword + "*"
+                        Dim weight As String = GetRightSC(RandomUpList.Item(uli).ToString)
+                        If PlayList.Item(pli).ToString Like pattern Then
+                            Dim copyNo As Integer
+                            For copyNo = 2 To CInt(weight)
                                 UnderPlaylist.Add(pli.ToString)
-                            Next addNin
+                            Next copyNo
                         End If
                     Next uli
                 End If
@@ -185,12 +185,12 @@ Public Class MainWindow
                         If RandomUpList.Count > 0 Then
                             Dim uli As Integer
                             For uli = 0 To RandomUpList.Count - 1
-                                Dim nowTstr As String = GetRightSC(RandomUpList.Item(uli).ToString)
+                                Dim weight As String = GetRightSC(RandomUpList.Item(uli).ToString)
                                 If PlayList.Item(pli).ToString.IndexOf(GetLeftSC(RandomUpList.Item(uli).ToString)) >= 0 Then
-                                    Dim addNin As Integer
-                                    For addNin = 2 To CInt(nowTstr)
+                                    Dim copyNo As Integer
+                                    For copyNo = 2 To CInt(weight)
                                         UnderPlaylist.Add(pli.ToString)
-                                    Next addNin
+                                    Next copyNo
                                 End If
                             Next uli
 
@@ -213,12 +213,12 @@ Public Class MainWindow
                                 If RandomUpList.Count > 0 Then
                                     Dim uli As Integer
                                     For uli = 0 To RandomUpList.Count - 1
-                                        Dim nowTstr As String = GetRightSC(RandomUpList.Item(uli).ToString)
+                                        Dim weight As String = GetRightSC(RandomUpList.Item(uli).ToString)
                                         If PlayList.Item(pli).ToString.IndexOf(GetLeftSC(RandomUpList.Item(uli).ToString)) >= 0 Then
-                                            Dim addNin As Integer
-                                            For addNin = 2 To CInt(nowTstr)
+                                            Dim copyNo As Integer
+                                            For copyNo = 2 To CInt(weight)
                                                 UnderPlaylist.Add(pli.ToString)
-                                            Next addNin
+                                            Next copyNo
                                         End If
                                     Next uli
 
