@@ -79,7 +79,7 @@ Public Class MainWindow
                 LoadtoArray(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\DPNX設定\default.dsl", PlayList)
                 If PlayList.Count > 0 Then
                     If PlayList.Item(0).ToString Like "*\*" Then
-                        ICD(PlayList)
+                        StripFolders(PlayList)
                     End If
                 End If
             End If
@@ -118,7 +118,7 @@ Public Class MainWindow
             Next i
             If PlayList.Count > 0 Then
                 If PlayList.Item(0).ToString Like "*\*" Then
-                    ICD(PlayList)
+                    StripFolders(PlayList)
                 End If
             End If
             NowFolder = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
@@ -263,7 +263,7 @@ Public Class MainWindow
             Next i
             If PlayList.Count > 0 Then
                 If PlayList.Item(0).ToString Like "*\*" Then
-                    ICD(PlayList)
+                    StripFolders(PlayList)
                 End If
             End If
             PlayListSelect(0)

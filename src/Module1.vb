@@ -24,7 +24,7 @@ Module Module1
     ''' <summary>
     ''' Keeps of each entry only the file name after its last "\".
     ''' </summary>
-    Public Sub ICD(ByVal list As ArrayList)
+    Public Sub StripFolders(ByVal list As ArrayList)
         Dim i As Integer
         For i = 0 To list.Count - 1
             list.Item(i) = list.Item(i).ToString.Substring(list.Item(i).ToString.LastIndexOf("\") + 1)
