@@ -107,7 +107,8 @@ Public Class MainWindow
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The folder comes from the picked file's path, and every .mp3 in it is listed. Like
             ' is case-insensitive here, so .MP3 also matches.
-            Dim MyArr() As String = System.IO.Directory.GetFiles(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
+            NowFolder = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
+            Dim MyArr() As String = System.IO.Directory.GetFiles(NowFolder)
             System.Array.Sort(MyArr)
             PlayList.Clear()
             Dim i As Integer
@@ -121,7 +122,6 @@ Public Class MainWindow
                     StripFolders(PlayList)
                 End If
             End If
-            NowFolder = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
             PlayListSelect(0)
             If ListWindow.Shown Then ListWindow.ListShow()
             ' Playlist indices changed, so a shuffle bag, filtered or not, is rebuilt for the new list.
